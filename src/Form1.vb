@@ -41,6 +41,8 @@ Public Class Form1
 			' Every file goes into all four maps whatever boxes are ticked. The ticks only choose
 			' which sections are printed.
 			For Each fileString In allFiles
+				' Without recursion the sub folders come back as entries too; only files are grouped.
+				If Directory.Exists(fileString) Then Continue For
 				Dim fi As New FileInfo(fileString)
 				Dim fileSize As Long = fi.Length
 				Dim fileName As String = Path.GetFileName(fileString)
