@@ -59,9 +59,7 @@ Public Class Form1Tests
 		Assert.Contains($"same.txt:{nl}{subSame}{nl}{same}{nl}", output)
 		Assert.DoesNotContain("5:", output)
 
-		Ctl("TextBoxSearchIn").Text = ""
-		Ctl("ButtonSubmit").PerformClick()
-		Assert.Equal(output, Ctl("TextBoxOutput").Text)
+		Assert.Equal(output, Search())
 	End Sub
 
 	<Fact>
