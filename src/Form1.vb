@@ -28,7 +28,13 @@ Public Class Form1
 					' Each call appends into allFiles through the ByRef results, so files from
 					' every listed folder land in one list. A folder listed twice adds its files
 					' twice.
-					allFiles = GetDirContents(searchPath, recursive, filter, New List(Of String), New List(Of String), False, allFiles, useRegex, caseSensitive)
+					Try
+						allFiles = GetDirContents(searchPath, recursive, filter, New List(Of String), New List(Of String), False, allFiles, useRegex, caseSensitive)
+					Catch ex As ArgumentException
+						' A search text that is not a valid pattern ends the search with its message.
+						Me.TextBoxOutput.Text = ex.Message
+						Return
+					End Try
 				End If
 			Next
 
@@ -141,7 +147,13 @@ Public Class Form1
 		If exclusions Is Nothing Then exclusions = New List(Of String)
 		If pathExclusions Is Nothing Then pathExclusions = New List(Of String)
 
-		Dim pds As String() = Directory.GetFileSystemEntries(dir)
+		Dim pds As String()
+		Try
+			pds = Directory.GetFileSystemEntries(dir)
+		Catch ex As UnauthorizedAccessException
+			' A folder that can't be read is skipped, so the rest of the scan goes on.
+			Return results
+		End Try
 
 		Dim dirs As New List(Of String)
 		Dim files As New List(Of String)

@@ -53,8 +53,12 @@ Public Class Form1Tests
 		Dim two = MakeFile("b/two.txt", "xyz")
 		Dim same = MakeFile("b/same.txt", "1234567")
 		Ctl("CheckBoxNames").Checked = True
+		' A sub folder that can't be read is skipped (root reads it anyway).
+		Dim locked = Directory.CreateDirectory(Path.Combine(root, "a/locked")).FullName
+		Process.Start("chmod", "000 " & locked).WaitForExit()
 
 		Dim output = Search("a", "b")
+		Process.Start("chmod", "700 " & locked).WaitForExit()
 		Assert.Contains($"3:{nl}{one}{nl}{two}{nl}", output)
 		Assert.Contains($"same.txt:{nl}{subSame}{nl}{same}{nl}", output)
 		Assert.DoesNotContain("5:", output)
@@ -113,6 +117,10 @@ Public Class Form1Tests
 		Assert.Contains(upper, output)
 		Assert.Contains(lower, output)
 		Assert.Contains(pear, output)
+
+		' A search text that is no valid pattern gives its error as the output.
+		Ctl("TextBoxFilter").Text = "(apple"
+		Assert.Contains("(apple", Search("a", "b"))
 	End Sub
 
 	<Fact>
