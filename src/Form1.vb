@@ -173,8 +173,8 @@ Public Class Form1
 		For Each sortedPd As String In allSorted
 			Dim exclusionFound As Boolean = False
 
-			For Each pathException In pathExclusions
-				If Regex.IsMatch(sortedPd, pathException) Then
+			For Each pathExclusion In pathExclusions
+				If Regex.IsMatch(sortedPd, pathExclusion) Then
 					exclusionFound = True
 					Exit For
 				End If
